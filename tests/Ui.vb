@@ -47,6 +47,12 @@ Friend NotInheritable Class Ui
         End Get
     End Property
 
+    Shared ReadOnly Property Settings As SevenScreensaverEditor.My.MySettings
+        Get
+            Return SevenScreensaverEditor.My.MySettings.Default
+        End Get
+    End Property
+
     Shared Function Run(Of T)(ByVal action As Func(Of T)) As T
         Dim result As T
         Dim failure As Exception = Nothing
@@ -117,7 +123,23 @@ Friend NotInheritable Class Ui
         control.GetType().GetMethod("On" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Shows the editor, picks the preset and clicks Set, as a user does.</summary>
+    Shared Sub SetPreset(ByVal editor As Func(Of Form), ByVal preset As String)
+        Run(Sub()
+                Dim form As Form = editor()
+                form.Show()
+                form.Controls.Find("Preset", True)(0).Text = preset
+                CType(form.Controls.Find("SetB", True)(0), Button).PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>A value of a screensaver in the stand-in registry, or Nothing when it is absent.</summary>
     Shared Function Value(ByVal screensaver As String, ByVal name As String) As String
         Return CStr(Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Screensavers\" & screensaver, name, Nothing))
+    End Function
+
+    ''' <summary>The messages in the Maildir of the stand-in mail server.</summary>
+    Shared Function Mails() As String()
+        Return Directory.GetFiles("/tmp/sevenscreensaver-stubs/Maildir/new")
     End Function
 End Class

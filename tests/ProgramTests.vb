@@ -1,0 +1,60 @@
+Public Class ProgramTests
+    <Fact>
+    Public Sub StartShowsTheBubblesEditorAndWritesTheBatch()
+        Dim main As Form = Ui.Start()
+        Assert.IsType(Of SevenScreensaverEditor.Main)(main)
+        Assert.True(Ui.Run(Function() main.Visible))
+        Dim batch As String = Ui.Run(Function() Ui.Forms.Main.TempDir.Text) & "\KillEveryCMDProcess.bat"
+        Assert.Equal({"@echo off", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe"}, File.ReadAllLines(batch))
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartMailsOnce()
+        Ui.Start()
+        Ui.Run(Sub() Ui.Settings.firstrun = "0")
+        Dim before As String() = Ui.Mails()
+        Ui.Run(Sub() Call New SevenScreensaverEditor.Main().Show())
+        Dim sent As String() = Ui.Mails().Except(before).ToArray()
+        Assert.Single(sent)
+        Assert.Contains("Subject: SevenScreensaverEditor Used!", File.ReadAllText(sent(0)))
+        Assert.Equal("1", Ui.Run(Function() Ui.Settings.firstrun))
+        Ui.Run(Sub() Call New SevenScreensaverEditor.Main().Show())
+        Assert.Equal(before.Length + 1, Ui.Mails().Length)
+    End Sub
+
+    <Fact>
+    Public Sub EditorButtonsSwitchEditors()
+        Ui.Start()
+        Ui.Run(Sub()
+                   Ui.Forms.Main.Show()
+                   Ui.Forms.Main.Button2.PerformClick()
+               End Sub)
+        Assert.True(Ui.Run(Function() Ui.Forms.Main2.Visible And Not Ui.Forms.Main.Visible))
+        Ui.Run(Sub() Ui.Forms.Main2.Button3.PerformClick())
+        Assert.True(Ui.Run(Function() Ui.Forms.Main3.Visible And Not Ui.Forms.Main2.Visible))
+        Ui.Run(Sub() Ui.Forms.Main3.Button1.PerformClick())
+        Assert.True(Ui.Run(Function() Ui.Forms.Main.Visible And Not Ui.Forms.Main3.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub ViewShowsEachScreensaverWithItsValues()
+        Ui.Start()
+        Ui.SetPreset(Function() Ui.Forms.Main, "Glassy (Big)")
+        Ui.SetPreset(Function() Ui.Forms.Main2, "Stuffy")
+        Ui.SetPreset(Function() Ui.Forms.Main3, "Meteor")
+        Dim screen As New StringWriter()
+        Dim console As TextWriter = System.Console.Out
+        System.Console.SetOut(screen)
+        Try
+            Ui.Run(Sub()
+                       Ui.Forms.Main.ViewB.PerformClick()
+                       Ui.Forms.Main2.ViewB.PerformClick()
+                       Ui.Forms.Main3.ViewB.PerformClick()
+                   End Sub)
+        Finally
+            System.Console.SetOut(console)
+        End Try
+        Assert.Equal({"Bubbles: Radius=1120000000 ShowShadows=1", "Mystify: Blur=1 LineWidth=1050000000 NumLines=15", "Ribbons: Blur=1 NumRibbons=4 RibbonWidth=1070000000"},
+                     screen.ToString().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+    End Sub
+End Class
