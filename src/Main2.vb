@@ -171,7 +171,12 @@ Public Class Main2
     End Sub
 
     Private Sub LineStyle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineStyle.SelectedIndexChanged
-
+        If LineStyle.Text = "Yes" Then
+            TextBox1.Text = "1"
+        End If
+        If LineStyle.Text = "No" Then
+            TextBox1.Text = "0"
+        End If
     End Sub
 
     Private Sub QGB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QGB.Click

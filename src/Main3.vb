@@ -217,6 +217,16 @@ Public Class Main3
 
     End Sub
 
+    Private Sub LineStyle_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineStyle.SelectedIndexChanged
+        If LineStyle.Text = "Yes" Then
+            TextBox1.Text = "1"
+        End If
+
+        If LineStyle.Text = "No" Then
+            TextBox1.Text = "0"
+        End If
+    End Sub
+
 
     Private Sub CustomR_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomR.Tick
 
