@@ -107,7 +107,7 @@ Public Class Main
         writer.WriteLine("taskkill /f /IM cmd.exe")
         writer.Close()
         ' When the setting is 0, the label keeps its designer text "ipadd".
-        If My.Settings.myip = 0 Then
+        If My.Settings.myip = "0" Then
         Else
             ipaddress.Text = My.Settings.myip
         End If

@@ -1,0 +1,54 @@
+Public Class ReportTests
+    ' Opens the report form from "Click here" on the Bubbles editor, as a user does.
+    Private Shared Sub OpenReport()
+        Ui.Post(Sub()
+                    Ui.Forms.Main.Show()
+                    Ui.Raise(Ui.Forms.Main.Label12, "Click")
+                End Sub)
+    End Sub
+
+    ' Fills the form, clicks Send Report and returns the box's text and the mail that arrived.
+    Private Shared Function Send(ByVal type As String, ByVal what As String, ByVal nickname As String, ByVal attachment As String) As String()
+        Dim before As String() = Ui.Mails()
+        Ui.Post(Sub()
+                    Dim report = Ui.Forms.SendReport
+                    report.ComboBox1.Text = type
+                    report.TextBox1.Text = what
+                    report.TextBox3.Text = nickname
+                    report.RichTextBox1.Text = "It stops at once."
+                    If attachment IsNot Nothing Then report.Label6.Text = attachment
+                    report.Button1.PerformClick()
+                End Sub)
+        Dim box As String = Ui.Answer(DialogResult.OK, 30000)
+        Return {box, String.Join("", Ui.Mails().Except(before).Select(Function(mail) File.ReadAllText(mail)))}
+    End Function
+
+    <Fact>
+    Public Sub SendReportMailsTextAddressAndPicture()
+        Ui.Start()
+        Ui.Run(Sub()
+                   Ui.Settings.license = "0"
+                   Ui.Settings.myip = "0"
+               End Sub)
+        OpenReport()
+        Assert.Contains("Sending feedback you agree", Ui.Answer(DialogResult.Yes))
+        Assert.Contains("Sending a message may take a while", Ui.Answer(DialogResult.OK))
+        Dim picture As String = Path.Combine(Path.GetTempPath(), "report.png")
+        Using image As New Drawing.Bitmap(4, 4)
+            image.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim sent As String() = Send("Question", "install", "Nick", picture)
+        Assert.Contains("Mail sent succesfully!", sent(0))
+        Assert.Contains("Subject: SevenScreensaverEditor: Question: install", sent(1))
+        Assert.Contains("It stops at once." & vbLf & vbLf & "Nick" & vbLf & "127.0.0.1", sent(1))
+        Assert.Contains("content-disposition: attachment; filename=report.png", sent(1))
+        Assert.Equal("127.0.0.1", Ui.Run(Function() Ui.Settings.myip))
+        ' A later start shows the kept address.
+        Assert.Equal("127.0.0.1", Ui.Run(Function()
+                                             Dim later As New SevenScreensaverEditor.Main()
+                                             later.Show()
+                                             later.Hide()
+                                             Return later.ipaddress.Text
+                                         End Function))
+    End Sub
+End Class
