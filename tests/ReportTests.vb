@@ -1,7 +1,8 @@
 Public Class ReportTests
-    ' Opens the report form from "Click here" on the Bubbles editor, as a user does.
+    ' Opens a new report form from "Click here" on the Bubbles editor, as a user does.
     Private Shared Sub OpenReport()
         Ui.Post(Sub()
+                    Ui.Forms.SendReport.Close()
                     Ui.Forms.Main.Show()
                     Ui.Raise(Ui.Forms.Main.Label12, "Click")
                 End Sub)
@@ -50,5 +51,45 @@ Public Class ReportTests
                                              later.Hide()
                                              Return later.ipaddress.Text
                                          End Function))
+    End Sub
+
+    <Fact>
+    Public Sub SubjectBodyAndFailedSend()
+        Ui.Start()
+        Ui.Run(Sub()
+                   Ui.Settings.license = "1"
+                   Ui.Settings.myip = "127.0.0.1"
+                   Ui.Forms.Main.ipaddress.Text = "127.0.0.1"
+               End Sub)
+        OpenReport()
+        ' Only Other, Question and Suggestion put the text box in the subject; no nickname, no line.
+        Dim sent As String() = Send("Mystify Bug", "ignored", "", Nothing)
+        Assert.Contains("Subject: SevenScreensaverEditor: Mystify Bug" & vbLf, sent(1))
+        Assert.Contains("It stops at once." & vbLf & vbLf & "127.0.0.1", sent(1))
+        Dim stubs As String = Path.Combine(Path.GetDirectoryName(GetType(ReportTests).Assembly.Location), "..", "..", "..", "..", "stubs")
+        Dim server As Process = Process.GetProcessById(CInt(File.ReadAllText("/tmp/sevenscreensaver-stubs/servers.pid")))
+        server.Kill()
+        server.WaitForExit()
+        Try
+            sent = Send("Other", "install", "Nick", Nothing)
+            Assert.Contains("Failed to send E-Mail!", sent(0))
+            Assert.Equal("", sent(1))
+        Finally
+            Process.Start("bash", Path.Combine(stubs, "start")).WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConsentNoClosesTheFormAndIsAskedOnce()
+        Ui.Start()
+        Ui.Run(Sub() Ui.Settings.license = "0")
+        OpenReport()
+        Assert.Contains("Sending feedback you agree", Ui.Answer(DialogResult.No))
+        Ui.Wait(200)
+        Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of SevenScreensaverEditor.SendReport)().Any(Function(report) report.Visible)))
+        Assert.Equal("1", Ui.Run(Function() Ui.Settings.license))
+        OpenReport()
+        Assert.Null(Ui.Answer(DialogResult.Yes, 1000))
+        Assert.True(Ui.Run(Function() Ui.Forms.SendReport.Visible))
     End Sub
 End Class
