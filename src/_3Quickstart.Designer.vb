@@ -42,9 +42,9 @@ Partial Class _3Quickstart
     '
     Me.Label1.AutoSize = True
     Me.Label1.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-    Me.Label1.Location = New System.Drawing.Point(30, 6)
+    Me.Label1.Location = New System.Drawing.Point(10, 6)
     Me.Label1.Name = "Label1"
-    Me.Label1.Size = New System.Drawing.Size(170, 19)
+    Me.Label1.Size = New System.Drawing.Size(190, 19)
     Me.Label1.TabIndex = 6
     Me.Label1.Text = "Choose number of ribbons"
     '
