@@ -23,6 +23,28 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub SecondStartInARowShowsTheWindowAgain()
+        Dim home As String = Path.Combine(Path.GetTempPath(), "second-start")
+        If Directory.Exists(home) Then Directory.Delete(home, True)
+        For start As Integer = 1 To 2
+            Dim info As New ProcessStartInfo("mono", """" & GetType(SevenScreensaverEditor.Main).Assembly.Location & """")
+            info.UseShellExecute = False
+            info.RedirectStandardError = True
+            info.EnvironmentVariables("HOME") = home
+            Using program As Process = Process.Start(info)
+                Assert.False(program.WaitForExit(6000))
+                program.Kill()
+                Assert.DoesNotContain("Exception", program.StandardError.ReadToEnd())
+            End Using
+            ' The first start saved firstrun; the settings it did not assign keep their "0".
+            Dim saved As String = File.ReadAllText(Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).Single())
+            For Each setting As String In {"firstrun""[^>]*>\s*<value>1<", "license""[^>]*>\s*<value>0<", "myip""[^>]*>\s*<value>0<"}
+                Assert.Matches("name=""" & setting, saved)
+            Next
+        Next
+    End Sub
+
+    <Fact>
     Public Sub EditorButtonsSwitchEditors()
         Ui.Start()
         Ui.Run(Sub()
