@@ -33,7 +33,6 @@ Public Class WScriptShell
             ElseIf program = "reg.exe" Or program = "reg" Then
                 code = Reg(words)
             ElseIf program.EndsWith(".bat") Then
-                code = 0
                 For Each batchLine As String In File.ReadAllLines(words(0))
                     code = Execute(batchLine)
                 Next

@@ -11,7 +11,7 @@ Public Class BubblesTests
         SetPreset("Glassy (Big)")
         Assert.Equal("1120000000", Ui.Value("Bubbles", "Radius"))
         Assert.Equal("1", Ui.Value("Bubbles", "ShowShadows"))
-        For Each name As String In {"MaterialGlass", "ShowBubbles", "SphereDensity", "TurbulenceNumOctaves"}
+        For Each name As String In Names.Except({"Radius", "ShowShadows"})
             Assert.Null(Ui.Value("Bubbles", name))
         Next
         SetPreset("Default")
