@@ -135,8 +135,8 @@ Public Class Main
         shell = CreateObject("wscript.shell")
         ' Without /v, reg ADD creates the key only. These two lines make sure the Screen 1 and
         ' Screen 2 subkeys exist, and leave existing values alone.
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 1", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 2", AppWinStyle.Hide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 1""", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 2""", AppWinStyle.Hide, True)
         shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         Button1.Enabled = False
@@ -149,12 +149,12 @@ Public Class Main
         ' "Default" leaves all six absent.
         If Preset.Text = "Default" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
 
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
 
@@ -164,16 +164,16 @@ Public Class Main
 
         If Preset.Text = "Glassy (Big)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
             ' Glassy presets do not write MaterialGlass, so it stays absent after the delete
             ' above. Metallic presets write it as 0.
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN  /d 1120000000 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN  /d 1120000000 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
 
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
 
@@ -181,76 +181,75 @@ Public Class Main
         End If
         If Preset.Text = "Glassy (Medium)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide, True)
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Glassy (Small)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Big)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1120000000 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1120000000 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Medium)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide, True)
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Small)" Then
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
             shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
-        ' Each DELETE is started through WScript.Shell Run without waiting, so the six deletes may
-        ' still be running when this handler returns. The ADDs are left to CustomB one interval
-        ' (1500 ms) later, so a late DELETE does not remove a value that was just written. ViewB
-        ' stays disabled until that tick has run.
+        ' Each DELETE is waited for, so the six deletes have ended when this handler returns. The
+        ' ADDs are left to CustomB one interval (1500 ms) later. ViewB stays disabled until that
+        ' tick has run.
         If Preset.Text = "Custom" Then
             ' BStyle, Bcg and Shadw are drop-down lists whose holders stay empty until a Yes/No or
             ' style is picked. This check therefore also catches those, not just blank text. BoS,
@@ -261,12 +260,12 @@ Public Class Main
                 Exit Sub
             End If
             Dim shell As Object = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
             shell = Nothing
             ViewB.Enabled = False
             CustomB.Start()
@@ -572,18 +571,17 @@ Public Class Main
         ' TextBox1, TextBox3 and TextBox2 are hidden holders for the 0/1 values behind BStyle, Bcg
         ' and Shadw. BoS, Bradius and BCC carry their numbers in their own Text once a name has
         ' been replaced.
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox1.Text & " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d " & Bradius.Text & " /f", AppWinStyle.Hide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox1.Text & " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d " & Bradius.Text & " /f", AppWinStyle.Hide, True)
         ' ShowBubbles gets TextBox3, which the Bcg handlers set to 0 for "Yes" and 1 for "No".
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox3.Text & " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox2.Text & " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /t REG_DWORD_LITTLE_ENDIAN /d " & BoS.Text & " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /t REG_DWORD_LITTLE_ENDIAN /d " & BCC.Text & " /f", AppWinStyle.Hide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowBubbles /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox3.Text & " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox2.Text & " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /t REG_DWORD_LITTLE_ENDIAN /d " & BoS.Text & " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /t REG_DWORD_LITTLE_ENDIAN /d " & BCC.Text & " /f", AppWinStyle.Hide, True)
         shell = Nothing
         shell = CreateObject("wscript.shell")
-        ' The reg.exe calls run under cmd.exe /k, so each one leaves a hidden console open. This
-        ' batch closes them. It force-kills every cmd.exe the user can reach, not only the ones
-        ' started here.
+        ' The reg.exe calls run under cmd.exe /c and are waited for, so none is left open. This
+        ' batch force-kills every cmd.exe the user can reach.
         shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         ViewB.Enabled = True

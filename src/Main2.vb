@@ -29,8 +29,8 @@ Public Class Main2
         ' The file was deleted just above, so append mode still leaves only these lines in it.
         Dim objwriter As New System.IO.StreamWriter(Main.TempDir.Text + "\KillEveryCMDProcess.bat", True)
         objwriter.WriteLine("@echo off")
-        ' /k keeps every cmd.exe window open after reg.exe ends, and these lines end them.
-        ' taskkill /IM matches every cmd.exe the user can end, not only the ones started here.
+        ' The reg commands run under /c, so they leave no cmd.exe open. taskkill /IM matches every
+        ' cmd.exe the user can end.
         objwriter.WriteLine("taskkill /f /IM cmd.exe")
         objwriter.WriteLine("taskkill /f /IM cmd.exe")
         objwriter.WriteLine("taskkill /f /IM cmd.exe")
@@ -41,11 +41,11 @@ Public Class Main2
         ' This form edits Mystify, so its own switch button stays disabled.
         Button2.Enabled = False
         shell = CreateObject("wscript.shell")
-        ' Run without a wait flag returns at once, so these commands and the batch file below run
-        ' concurrently. Their finishing order is not fixed.
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify\Screen 1", vbHide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify\Screen 2", vbHide)
-        ' Run hidden straight after the reg commands, which may still be running at that moment.
+        ' With the wait flag, Run returns once the command has ended, so these commands end before
+        ' the batch file below starts.
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify\Screen 1""", vbHide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify\Screen 2""", vbHide, True)
+        ' Run hidden once the reg commands have ended.
         shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
         shell = Nothing
     End Sub
@@ -74,32 +74,32 @@ Public Class Main2
         ' the matching change here.
         If Preset.Text = "Default" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide, True)
             shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
             shell = Nothing
         End If
         ' Lonely Waves writes Blur 1 and NumLines 5 and leaves LineWidth absent.
         If Preset.Text = "Lonely Waves" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d 5 /f", vbHide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d 5 /f", vbHide, True)
             shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
             shell = Nothing
         End If
         ' Stuffy writes Blur 1, NumLines 15 and LineWidth 1050000000.
         If Preset.Text = "Stuffy" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d 15 /f", vbHide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1050000000 /f", vbHide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d 15 /f", vbHide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1050000000 /f", vbHide, True)
             shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
             shell = Nothing
         End If
@@ -111,14 +111,14 @@ Public Class Main2
                 Return
             Else
                 shell = CreateObject("wscript.shell")
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide)
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide)
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /f", vbHide, True)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /f", vbHide, True)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /f", vbHide, True)
                 shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
                 shell = Nothing
-                ' The custom values are written on the timer's first tick rather than here. Run
-                ' returns at once, so this puts at least one interval (100 ms by default, as the
-                ' designer sets none) between starting the deletes above and the new writes.
+                ' The custom values are written on the timer's first tick rather than here, one
+                ' interval (100 ms by default, as the designer sets none) after the deletes above
+                ' have ended.
                 CustomM.Start()
             End If
         End If
@@ -130,17 +130,17 @@ Public Class Main2
     End Sub
 
     Private Sub CustomM_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomM.Tick
-        ' Only digits pass, so a word left in either box stops the timer and writes nothing. The
-        ' Blur value comes from TextBox1 exactly as it stands.
-        If Not Regex.IsMatch(LWidth.Text, "^[0-9]+$") Or Not Regex.IsMatch(BLines.Text, "^[0-9]+$") Then
+        ' Only digits pass, so a word left in any of the three boxes stops the timer and writes
+        ' nothing.
+        If Not Regex.IsMatch(LWidth.Text, "^[0-9]+$") Or Not Regex.IsMatch(BLines.Text, "^[0-9]+$") Or Not Regex.IsMatch(TextBox1.Text, "^[0-9]+$") Then
             CustomM.Stop()
             MsgBox("Please enter numbers only")
             Return
         End If
         shell = CreateObject("wscript.shell")
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " & TextBox1.Text & " /f", vbHide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /t REG_DWORD_LITTLE_ENDIAN  /d " & LWidth.Text & " /f", vbHide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d " & BLines.Text & " /f", vbHide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " & TextBox1.Text & " /f", vbHide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /t REG_DWORD_LITTLE_ENDIAN  /d " & LWidth.Text & " /f", vbHide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d " & BLines.Text & " /f", vbHide, True)
         shell = Nothing
         shell = CreateObject("wscript.shell")
         shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)

@@ -75,18 +75,18 @@ Public Class Main3
 
 
         shell = CreateObject("wscript.shell")
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 1", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 2", AppWinStyle.Hide)
-        ' Each reg.exe call runs under cmd /k, which leaves its hidden cmd window open. This batch
-        ' file is launched afterwards to end cmd.exe processes by image name.
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 1""", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 2""", AppWinStyle.Hide, True)
+        ' Each reg.exe call runs under cmd /c and is waited for, so no cmd window is left open. This
+        ' batch file is launched afterwards to end cmd.exe processes by image name.
         shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         ' This form edits Ribbons, so the button that switches to the Ribbons editor is disabled.
         Button3.Enabled = False
 
         shell = CreateObject("wscript.shell")
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 1", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 2", AppWinStyle.Hide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 1""", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 2""", AppWinStyle.Hide, True)
         shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
     End Sub
@@ -138,9 +138,9 @@ Public Class Main3
         ' Default only deletes the three values, so the screensaver runs without them.
         If Preset.Text = "Default" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide, True)
             shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
 
@@ -151,11 +151,11 @@ Public Class Main3
         ' Blur here, does not carry over from an earlier choice.
         If Preset.Text = "Sunshine" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d 73 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1009200000 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d 73 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1009200000 /f", AppWinStyle.Hide, True)
             shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
 
@@ -163,12 +163,12 @@ Public Class Main3
 
         If Preset.Text = "Meteor" Then
             shell = CreateObject("wscript.shell")
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d 4 /f", AppWinStyle.Hide)
-            shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1070000000 /f", AppWinStyle.Hide)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d 1 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d 4 /f", AppWinStyle.Hide, True)
+            shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d 1070000000 /f", AppWinStyle.Hide, True)
             shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
 
@@ -182,9 +182,9 @@ Public Class Main3
                 Exit Sub
             Else
                 shell = CreateObject("wscript.shell")
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide)
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide)
-                shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /f", AppWinStyle.Hide, True)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /f", AppWinStyle.Hide, True)
+                shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /f", AppWinStyle.Hide, True)
                 shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
                 shell = Nothing
                 ' The ADD commands run from CustomR_Tick one timer interval later. The designer
@@ -234,9 +234,9 @@ Public Class Main3
         shell = CreateObject("wscript.shell")
         ' Each value is reduced to digits before it is joined into the cmd line, so only digits
         ' from the field reach reg.exe.
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(TextBox1.Text) + " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(LWidth.Text) + " /f", AppWinStyle.Hide)
-        shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(BLines.Text) + " /f", AppWinStyle.Hide)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(TextBox1.Text) + " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(LWidth.Text) + " /f", AppWinStyle.Hide, True)
+        shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(BLines.Text) + " /f", AppWinStyle.Hide, True)
         shell = Nothing
 
         shell = CreateObject("wscript.shell")

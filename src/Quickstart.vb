@@ -30,13 +30,13 @@ Public Class Quickstart
 
     If ComboBox1.Text = "Glassy" Then
       Dim Drawing As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
-      Drawing.WriteLine("cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 1 /f")
+      Drawing.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 1 /f")
       Drawing.Close()
     End If
 
     If ComboBox1.Text = "Metallic" Then
       Dim Drawing As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
-      Drawing.WriteLine("cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f")
+      Drawing.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f")
       Drawing.Close()
     End If
 

@@ -20,7 +20,7 @@ Public Class _2Quickstart
       Number = "80"
     End If
     shell = CreateObject("wscript.shell")
-    shell.run("C:\Windows\System32\cmd.exe /k %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d " & Number & " /f", AppWinStyle.Hide)
+    shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d " & Number & " /f", AppWinStyle.Hide, True)
     shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
     shell = Nothing
     Close()

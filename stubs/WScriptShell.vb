@@ -3,25 +3,37 @@
 ' program off Windows only (see the .vbproj); CreateObject("wscript.shell") finds it by its ProgId.
 ' reg.exe works on Microsoft.Win32.Registry.CurrentUser, which Mono keeps in ~/.mono/registry.
 Imports System.IO
+Imports System.Linq
 Imports System.Runtime.InteropServices
+Imports System.Text.RegularExpressions
 Imports Microsoft.Win32
 
 <ProgId("WScript.Shell")>
 Public Class WScriptShell
 
     ''' <summary>
-    ''' Runs the command to its end and returns its exit code; the window style and the wait flag
-    ''' change nothing here, as no console is shown.
+    ''' With the wait flag, runs the command to its end and returns its exit code; without it, starts
+    ''' the command on a thread of its own and returns 0 at once, as Windows does. The window style
+    ''' changes nothing here, as no console is shown.
     ''' </summary>
     Public Function Run(ByVal command As String, Optional ByVal windowStyle As Integer = 1, Optional ByVal waitOnReturn As Boolean = False) As Integer
-        Return Execute(command)
+        If waitOnReturn Then Return Execute(command)
+        Threading.ThreadPool.QueueUserWorkItem(Sub()
+                                                   Try
+                                                       Execute(command)
+                                                   Catch ex As Exception
+                                                       Console.Error.WriteLine(ex.Message)
+                                                   End Try
+                                               End Sub)
+        Return 0
     End Function
 
-    ' One command line as cmd.exe runs it: "A && B" runs B only when A succeeded.
+    ' One command line as cmd.exe runs it: "A && B" runs B only when A succeeded; a word in quotes
+    ' may hold spaces.
     Private Function Execute(ByVal line As String) As Integer
         Dim code As Integer = 0
         For Each part As String In line.Split(New String() {"&&"}, StringSplitOptions.None)
-            Dim words As String() = part.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+            Dim words As String() = Regex.Matches(part, "(""[^""]*""|[^ ""])+").Cast(Of Match)().Select(Function(word) word.Value).ToArray()
             If words.Length = 0 Then Continue For
             Dim program As String = words(0).Substring(words(0).LastIndexOf("\"c) + 1).ToLowerInvariant()
             If program = "cmd.exe" Or program = "cmd" Then
@@ -54,7 +66,7 @@ Public Class WScriptShell
     ' reg.exe ADD key [/v name /t REG_DWORD /d number] [/f], and reg.exe DELETE key /v name [/f].
     Private Function Reg(ByVal words As String()) As Integer
         Dim operation As String = If(words.Length > 1, words(1).ToUpperInvariant(), "")
-        Dim key As String = If(words.Length > 2, words(2), "")
+        Dim key As String = If(words.Length > 2, words(2).Replace("""", ""), "")
         Dim name As String = Nothing, type As String = Nothing, data As String = Nothing
         For i As Integer = 3 To words.Length - 1
             Dim word As String = words(i).ToLowerInvariant()

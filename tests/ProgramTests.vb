@@ -73,10 +73,12 @@ Public Class ProgramTests
                        Ui.Forms.Main2.ViewB.PerformClick()
                        Ui.Forms.Main3.ViewB.PerformClick()
                    End Sub)
+            ' Run does not wait for a screensaver, so its line comes a moment later.
+            Ui.Wait(1000)
         Finally
             System.Console.SetOut(console)
         End Try
         Assert.Equal({"Bubbles: Radius=1120000000 ShowShadows=1", "Mystify: Blur=1 LineWidth=1050000000 NumLines=15", "Ribbons: Blur=1 NumRibbons=4 RibbonWidth=1070000000"},
-                     screen.ToString().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+                     screen.ToString().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(line) line))
     End Sub
 End Class
