@@ -99,12 +99,12 @@ Public Class Main
         ' exactly these seven lines. Without it, every launch would add another copy.
         Dim writer As New StreamWriter(TempDir.Text & "\KillEveryCMDProcess.bat", True)
         writer.WriteLine("@echo off")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
-        writer.WriteLine("taskkill /f /IM cmd.exe")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
         writer.Close()
         ' When the setting is 0, the label keeps its designer text "ipadd".
         If My.Settings.myip = "0" Then
@@ -581,7 +581,7 @@ Public Class Main
         shell = Nothing
         shell = CreateObject("wscript.shell")
         ' The reg.exe calls run under cmd.exe /c and are waited for, so none is left open. This
-        ' batch force-kills every cmd.exe the user can reach.
+        ' batch ends only cmd.exe processes that this program started, never the user's own.
         shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         ViewB.Enabled = True

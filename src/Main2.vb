@@ -29,14 +29,14 @@ Public Class Main2
         ' The file was deleted just above, so append mode still leaves only these lines in it.
         Dim objwriter As New System.IO.StreamWriter(Main.TempDir.Text + "\KillEveryCMDProcess.bat", True)
         objwriter.WriteLine("@echo off")
-        ' The reg commands run under /c, so they leave no cmd.exe open. taskkill /IM matches every
-        ' cmd.exe the user can end.
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
-        objwriter.WriteLine("taskkill /f /IM cmd.exe")
+        ' These lines end the cmd.exe processes that this program started, and no other; the
+        ' reg commands run under /c, so they leave none open.
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        objwriter.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
         objwriter.Close()
         ' This form edits Mystify, so its own switch button stays disabled.
         Button2.Enabled = False

@@ -65,12 +65,12 @@ Public Class Main3
         ' another copy of the lines.
         Dim ShowLog As New System.IO.StreamWriter(Main.TempDir.Text & "\KillEveryCMDProcess.bat", True)
         ShowLog.WriteLine("@echo off")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
-        ShowLog.WriteLine("taskkill /f /IM cmd.exe")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
         ShowLog.Close()
 
 
@@ -78,7 +78,7 @@ Public Class Main3
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 1""", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons\Screen 2""", AppWinStyle.Hide, True)
         ' Each reg.exe call runs under cmd /c and is waited for, so no cmd window is left open. This
-        ' batch file is launched afterwards to end cmd.exe processes by image name.
+        ' batch file is launched afterwards to end cmd.exe processes that this program started.
         shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         ' This form edits Ribbons, so the button that switches to the Ribbons editor is disabled.

@@ -50,9 +50,9 @@ Public Class WScriptShell
                 Next
             ElseIf program.EndsWith(".scr") Then
                 code = Screensaver(program.Substring(0, program.Length - 4))
-            ElseIf program = "@echo" Or program = "taskkill" Or program = "taskkill.exe" Then
-                ' The commands here run to their end and leave no console, so taskkill finds
-                ' nothing to end.
+            ElseIf program = "@echo" Or program = "taskkill" Or program = "taskkill.exe" Or program = "wmic" Then
+                ' The commands here run to their end and leave no console, so taskkill and wmic
+                ' find nothing to end.
                 code = 0
             Else
                 Console.Error.WriteLine("'" & words(0) & "' is not recognized as an internal or external command.")

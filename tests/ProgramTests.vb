@@ -5,7 +5,9 @@ Public Class ProgramTests
         Assert.IsType(Of SevenScreensaverEditor.Main)(main)
         Assert.True(Ui.Run(Function() main.Visible))
         Dim batch As String = Ui.Run(Function() Ui.Forms.Main.TempDir.Text) & "\KillEveryCMDProcess.bat"
-        Assert.Equal({"@echo off", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe", "taskkill /f /IM cmd.exe"}, File.ReadAllLines(batch))
+        ' It ends only the cmd.exe processes that this program started.
+        Dim ending As String = "wmic process where ""name='cmd.exe' and ParentProcessId=" & Process.GetCurrentProcess().Id & """ call terminate"
+        Assert.Equal({"@echo off"}.Concat(Enumerable.Repeat(ending, 6)), File.ReadAllLines(batch))
     End Sub
 
     <Fact>
