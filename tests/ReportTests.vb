@@ -62,6 +62,9 @@ Public Class ReportTests
                    Ui.Forms.Main.ipaddress.Text = "127.0.0.1"
                End Sub)
         OpenReport()
+        ' A later open, with consent given before, is set up as the first one.
+        Assert.True(Ui.Run(Function() Ui.Forms.SendReport.ComboBox1.Text = "Bubbles Bug" And Not Ui.Forms.SendReport.TextBox1.Enabled))
+        Assert.Contains("*.png", Ui.Run(Function() Ui.Forms.SendReport.OpenFileDialog1.Filter))
         ' Only Other, Question and Suggestion put the text box in the subject; no nickname, no line.
         Dim sent As String() = Send("Mystify Bug", "ignored", "", Nothing)
         Assert.Contains("Subject: SevenScreensaverEditor: Mystify Bug" & vbLf, sent(1))
@@ -74,22 +77,24 @@ Public Class ReportTests
             sent = Send("Other", "install", "Nick", Nothing)
             Assert.Contains("Failed to send E-Mail!", sent(0))
             Assert.Equal("", sent(1))
+            ' With no address kept, the failed lookup is said the same way.
+            Ui.Run(Sub() Ui.Settings.myip = "0")
+            Assert.Contains("Failed to send E-Mail!", Send("Other", "install", "Nick", Nothing)(0))
         Finally
             Process.Start("bash", Path.Combine(stubs, "start")).WaitForExit()
         End Try
     End Sub
 
     <Fact>
-    Public Sub ConsentNoClosesTheFormAndIsAskedOnce()
+    Public Sub ConsentNoClosesTheFormAndAsksAgain()
         Ui.Start()
         Ui.Run(Sub() Ui.Settings.license = "0")
-        OpenReport()
-        Assert.Contains("Sending feedback you agree", Ui.Answer(DialogResult.No))
-        Ui.Wait(200)
-        Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of SevenScreensaverEditor.SendReport)().Any(Function(report) report.Visible)))
-        Assert.Equal("1", Ui.Run(Function() Ui.Settings.license))
-        OpenReport()
-        Assert.Null(Ui.Answer(DialogResult.Yes, 1000))
-        Assert.True(Ui.Run(Function() Ui.Forms.SendReport.Visible))
+        For Each time As Integer In {1, 2}
+            OpenReport()
+            Assert.Contains("Sending feedback you agree", Ui.Answer(DialogResult.No))
+            Ui.Wait(200)
+            Assert.False(Ui.Run(Function() Application.OpenForms.OfType(Of SevenScreensaverEditor.SendReport)().Any(Function(report) report.Visible)))
+            Assert.Equal("0", Ui.Run(Function() Ui.Settings.license))
+        Next
     End Sub
 End Class
