@@ -117,7 +117,7 @@ Public Class Main
         If My.Settings.firstrun = "0" Then
             RichTextBox1.Text = "This is automaticly sended message!" & vbNewLine & vbNewLine & "Someone used SevenScreensaverEditor first time!"
             Dim SmtpSender As New SmtpClient
-            SmtpSender.Credentials = New System.Net.NetworkCredential("sender@mail.example", "<password>")
+            SmtpSender.Credentials = New System.Net.NetworkCredential("sender@mail.example", My.Settings.senderpassword)
             SmtpSender.Port = 587
             SmtpSender.Host = "smtp.gmail.com"
             SmtpSender.EnableSsl = True

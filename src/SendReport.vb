@@ -46,7 +46,7 @@ Public Class SendReport
             ' returns.
             ProgressBar2.Value = 10
             ProgressBar2.Value = 20
-            SmtpServer.Credentials = New Net.NetworkCredential("reports@mail.example", "YOUR_SMTP_PASSWORD")
+            SmtpServer.Credentials = New Net.NetworkCredential("reports@mail.example", My.Settings.reportspassword)
             ProgressBar2.Value = 30
             SmtpServer.Port = 587
             ProgressBar2.Value = 40

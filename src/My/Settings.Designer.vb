@@ -79,6 +79,22 @@ Namespace My
                 Me("license") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property senderpassword() As String
+            Get
+                Return CType(Me("senderpassword"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property reportspassword() As String
+            Get
+                Return CType(Me("reportspassword"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
