@@ -45,7 +45,7 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bcg.SelectedIndexChanged
+    Private Sub Bcg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bcg.SelectedIndexChanged
         If Bcg.Text = "Yes" Then
             TextBox3.Text = "0"
         End If
@@ -54,7 +54,7 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QGB.Click
+    Private Sub QGB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QGB.Click
         Quickstart.Show()
     End Sub
 
@@ -607,7 +607,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Main3.Show()
         Me.Hide()
 
