@@ -32,10 +32,10 @@ Public Class Main3
     ''' fresh one.
     ''' </summary>
     Private Sub Main3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim X = New Object
-        X = My.Computer.FileSystem
-        If X.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
-            X.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
+        Dim file = New Object
+        file = My.Computer.FileSystem
+        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
+            file.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
         End If
 
         shell = CreateObject("wscript.shell")
@@ -49,29 +49,29 @@ Public Class Main3
 
 
     Private Sub Main3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim X = New Object
-        X = My.Computer.FileSystem
+        Dim file = New Object
+        file = My.Computer.FileSystem
         Preset.Text = "Default"
         ' The custom fields start disabled because Preset starts at Default.
         ' Preset_SelectedIndexChanged enables them only for Custom.
         LineStyle.Enabled = False
         LWidth.Enabled = False
         BLines.Enabled = False
-        If X.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
-            X.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
+        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
+            file.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
         End If
 
         ' Append mode is on, so the old file is deleted first. Otherwise each load would add
         ' another copy of the lines.
-        Dim ShowLog As New System.IO.StreamWriter(Main.TempDir.Text & "\KillEveryCMDProcess.bat", True)
-        ShowLog.WriteLine("@echo off")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
-        ShowLog.Close()
+        Dim writer As New System.IO.StreamWriter(Main.TempDir.Text & "\KillEveryCMDProcess.bat", True)
+        writer.WriteLine("@echo off")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.WriteLine("wmic process where ""name='cmd.exe' and ParentProcessId=" & Diagnostics.Process.GetCurrentProcess().Id & """ call terminate")
+        writer.Close()
 
 
         shell = CreateObject("wscript.shell")

@@ -29,15 +29,15 @@ Public Class Quickstart
     End If
 
     If ComboBox1.Text = "Glassy" Then
-      Dim Drawing As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
-      Drawing.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 1 /f")
-      Drawing.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 1 /f")
+      writer.Close()
     End If
 
     If ComboBox1.Text = "Metallic" Then
-      Dim Drawing As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
-      Drawing.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f")
-      Drawing.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesStyle.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f")
+      writer.Close()
     End If
 
     ' Hiding rather than closing leaves BubblesStyle.bat on disk.

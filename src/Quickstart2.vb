@@ -29,33 +29,33 @@ Public Class Quickstart2
     ' The item names are distinct, so exactly one branch writes; its /d number goes to reg.exe as
     ' written.
     If ComboBox1.Text = "Tiny" Then
-      Dim Drawing1 As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
-      Drawing1.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1100000000 /f")
-      Drawing1.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1100000000 /f")
+      writer.Close()
     End If
 
     If ComboBox1.Text = "Small" Then
-      Dim Drawing2 As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
-      Drawing2.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1101111000 /f")
-      Drawing2.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1101111000 /f")
+      writer.Close()
     End If
 
     If ComboBox1.Text = "Normal" Then
-      Dim Drawing3 As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
-      Drawing3.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1115000000 /f")
-      Drawing3.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1115000000 /f")
+      writer.Close()
     End If
 
     If ComboBox1.Text = "Big" Then
-      Dim Drawing4 As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
-      Drawing4.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1120000000 /f")
-      Drawing4.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1120000000 /f")
+      writer.Close()
     End If
 
     If ComboBox1.Text = "Huge" Then
-      Dim Drawing5 As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
-      Drawing5.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1130000000 /f")
-      Drawing5.Close()
+      Dim writer As New System.IO.StreamWriter(Main.TempDir.Text + "\BubblesSize.bat", True)
+      writer.WriteLine("cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1130000000 /f")
+      writer.Close()
     End If
 
     Quickstart3.Show()
