@@ -62,8 +62,7 @@ Public Class Main
     ''' Removes the batch written by Main_Load, so a fresh one is written on the next start.
     ''' </summary>
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim file As New Object
-        file = My.Computer.FileSystem
+        Dim file = My.Computer.FileSystem
         If file.FileExists(TempDir.Text & "\KillEveryCMDProcess.bat") Then
             file.DeleteFile(TempDir.Text & "\KillEveryCMDProcess.bat")
         End If
@@ -82,8 +81,7 @@ Public Class Main
         ' Every path to the batch is built from this label's text, so it has to be set before
         ' anything below that touches the batch.
         TempDir.Text = My.Computer.FileSystem.SpecialDirectories.Temp
-        Dim file As New Object
-        file = My.Computer.FileSystem
+        Dim file = My.Computer.FileSystem
         Preset.Text = "Default"
         BStyle.Enabled = False
         BCC.Enabled = False
@@ -137,7 +135,7 @@ Public Class Main
         ' Screen 2 subkeys exist, and leave existing values alone.
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 1""", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD ""HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles\Screen 2""", AppWinStyle.Hide, True)
-        shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+        shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
         Button1.Enabled = False
     End Sub
@@ -156,7 +154,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
 
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
 
             shell = Nothing
         End If
@@ -175,7 +173,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN  /d 1120000000 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
 
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
 
             shell = Nothing
         End If
@@ -189,7 +187,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide, True)
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Glassy (Small)" Then
@@ -202,7 +200,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe DELETE HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Big)" Then
@@ -216,7 +214,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1120000000 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Medium)" Then
@@ -230,7 +228,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1110000000 /f", AppWinStyle.Hide, True)
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         If Preset.Text = "Metallic (Small)" Then
@@ -244,7 +242,7 @@ Public Class Main
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v MaterialGlass /t REG_DWORD_LITTLE_ENDIAN /d 0 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v Radius /t REG_DWORD_LITTLE_ENDIAN /d 1070000000 /f", AppWinStyle.Hide, True)
             shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d 1 /f", AppWinStyle.Hide, True)
-            shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+            shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
             shell = Nothing
         End If
         ' Each DELETE is waited for, so the six deletes have ended when this handler returns. The
@@ -273,7 +271,7 @@ Public Class Main
         ' Runs after every preset, including Custom. For Custom, the ADDs started later by CustomB
         ' then run the batch once more.
         shell = CreateObject("wscript.shell")
-        shell.run("" & TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
+        shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
     End Sub
 

@@ -2,8 +2,7 @@ Imports System.Text.RegularExpressions
 Public Class Main2
     Dim shell
     Private Sub Main2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim filesys As Object = New Object
-        filesys = My.Computer.FileSystem
+        Dim filesys = My.Computer.FileSystem
         If filesys.FileExists(Main.TempDir.Text + "\KillEveryCMDProcess.bat") Then
             filesys.DeleteFile(Main.TempDir.Text + "\KillEveryCMDProcess.bat")
         End If
@@ -15,8 +14,7 @@ Public Class Main2
     End Sub
 
     Private Sub Main2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim filesys As Object = New Object
-        filesys = My.Computer.FileSystem
+        Dim filesys = My.Computer.FileSystem
         ' Preset is a DropDownList, so setting Text selects the matching item and raises
         ' SelectedIndexChanged. That handler disables the same three fields.
         Preset.Text = "Default"

@@ -32,9 +32,8 @@ Public Class Main3
     ''' fresh one.
     ''' </summary>
     Private Sub Main3_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim file = New Object
-        file = My.Computer.FileSystem
-        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
+        Dim file = My.Computer.FileSystem
+        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") Then
             file.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
         End If
 
@@ -49,15 +48,14 @@ Public Class Main3
 
 
     Private Sub Main3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim file = New Object
-        file = My.Computer.FileSystem
+        Dim file = My.Computer.FileSystem
         Preset.Text = "Default"
         ' The custom fields start disabled because Preset starts at Default.
         ' Preset_SelectedIndexChanged enables them only for Custom.
         LineStyle.Enabled = False
         LWidth.Enabled = False
         BLines.Enabled = False
-        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") = True Then
+        If file.FileExists(Main.TempDir.Text & "\KillEveryCMDProcess.bat") Then
             file.DeleteFile(Main.TempDir.Text & "\KillEveryCMDProcess.bat")
         End If
 

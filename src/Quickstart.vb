@@ -3,7 +3,7 @@ Public Class Quickstart
   ''' <summary>
   ''' Typed as Object, so FileExists and DeleteFile are bound at run time.
   ''' </summary>
-  Dim FileSysteem = New Object
+  Dim FileSysteem As Object
 
   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
   End Sub

@@ -105,7 +105,7 @@ Public Class SendReport
     ''' placeholder. Cancelling the dialog keeps the placeholder.
     ''' </summary>
     Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
-        If Label6.Text = "Click to browse and again to remove" = True Then
+        If Label6.Text = "Click to browse and again to remove" Then
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Label6.Text = OpenFileDialog1.FileName
             End If
