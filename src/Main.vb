@@ -576,8 +576,6 @@ Public Class Main
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v ShowShadows /t REG_DWORD_LITTLE_ENDIAN /d " & TextBox2.Text & " /f", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v SphereDensity /t REG_DWORD_LITTLE_ENDIAN /d " & BoS.Text & " /f", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Bubbles /v TurbulenceNumOctaves /t REG_DWORD_LITTLE_ENDIAN /d " & BCC.Text & " /f", AppWinStyle.Hide, True)
-        shell = Nothing
-        shell = CreateObject("wscript.shell")
         ' The reg.exe calls run under cmd.exe /c and are waited for, so none is left open. This
         ' batch ends only cmd.exe processes that this program started, never the user's own.
         shell.run(TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)

@@ -139,8 +139,6 @@ Public Class Main2
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " & TextBox1.Text & " /f", vbHide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v LineWidth /t REG_DWORD_LITTLE_ENDIAN  /d " & LWidth.Text & " /f", vbHide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Mystify /v NumLines /t REG_DWORD_LITTLE_ENDIAN  /d " & BLines.Text & " /f", vbHide, True)
-        shell = Nothing
-        shell = CreateObject("wscript.shell")
         shell.run(Main.TempDir.Text + "\KillEveryCMDProcess.bat", vbHide)
         shell = Nothing
         ' The timer stops after a single pass, so each Set click writes the custom values once.

@@ -235,9 +235,6 @@ Public Class Main3
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v Blur /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(TextBox1.Text) + " /f", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v RibbonWidth /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(LWidth.Text) + " /f", AppWinStyle.Hide, True)
         shell.run("C:\Windows\System32\cmd.exe /c %windir%\System32\reg.exe ADD HKCU\Software\Microsoft\Windows\CurrentVersion\Screensavers\Ribbons /v NumRibbons /t REG_DWORD_LITTLE_ENDIAN  /d " + DigitsOnly(BLines.Text) + " /f", AppWinStyle.Hide, True)
-        shell = Nothing
-
-        shell = CreateObject("wscript.shell")
         shell.run(Main.TempDir.Text & "\KillEveryCMDProcess.bat", AppWinStyle.Hide)
         shell = Nothing
 
